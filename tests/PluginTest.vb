@@ -63,7 +63,7 @@ Public MustInherit Class PluginTest
                 Select String.Join("|", From c In columns Select row.SubItems(c).Text)).ToArray()
     End Function
 
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Overridable Sub Dispose() Implements IDisposable.Dispose
         For Each host As HostWindow In hosts
             host.Close()
         Next

@@ -26,7 +26,7 @@ Public Class RegistryCleaner
         If File.Exists(winapp_file) Then
             return_keys()
         Else
-            ToolTip1.Show(translate_string("The registry cleaning definitions could not be found. Ensure that you have CleanSync enabled."), btnScanRegistry, 1000)
+            ToolTip1.Show(translate_string("The registry cleaning definitions could not be found. Ensure that you have CleanSync enabled."), btnScanRegistry, 0, 0, 1000)
         End If
 
         If lbRegistry.Items.Count > 0 Then
@@ -52,7 +52,7 @@ Public Class RegistryCleaner
             DeleteAll = True
         End If
 
-        For Each itm As ListViewItem In lbRegistry.Items
+        For Each itm As ListViewItem In lbRegistry.Items.Cast(Of ListViewItem).ToList()
             ' SubItems(1) is the Key column added in formload.
             Dim DeleteKey As String = itm.SubItems(1).Text
             If DeleteAll = True Then

@@ -46,8 +46,9 @@ Public Module API
         If Not running Then host.Progress.Value = 0
     End Sub
 
+    ''' <summary>Shown over the progress bar; Mono shows a tooltip only at a given place.</summary>
     Public Sub display_tooltip_alert(text As String)
-        tip.Show(text, host, 5000)
+        tip.Show(text, host, 0, host.Progress.Top, 5000)
     End Sub
 
     ''' <summary>
