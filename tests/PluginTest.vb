@@ -4,9 +4,6 @@ Imports System.Threading
 Imports System_Ninja
 Imports Xunit
 
-' The plug-ins share the process's working directory, so their tests run one at a time.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ''' <summary>
 ''' Gives each test a working directory of its own, starts plug-ins in the host window as the host
 ''' does, and answers the message boxes they show.

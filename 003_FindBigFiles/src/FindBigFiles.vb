@@ -169,7 +169,7 @@ Public Class FindBigFiles
         DeleteFileToolStripMenuItem.Enabled = False
         Me.Cursor = Cursors.WaitCursor
         Dim indx As Integer = 0
-        For Each itm As ListViewItem In lb.Items
+        For Each itm As ListViewItem In lb.Items.Cast(Of ListViewItem).ToList()
             Dim filename As String = itm.SubItems(1).Text
             If itm.Selected Then
                 indx += 1

@@ -1,0 +1,88 @@
+Imports System.IO
+Imports Xunit
+
+Public Class FindBigFilesTests
+    Inherits PluginTest
+
+    Private ReadOnly finder As New FindBigFiles.FindBigFiles
+    Private ReadOnly folder As String = Path.Combine(WorkDir, "media")
+
+    Public Sub New()
+        Directory.CreateDirectory(Path.Combine(folder, "sub"))
+        ' Sparse files: the size without the disk space.
+        For Each name As String In {"big.mp4", "big.mp3", Path.Combine("sub", "big.zip")}
+            Using file As New FileStream(Path.Combine(folder, name), FileMode.Create)
+                file.SetLength(60L * 1024 * 1024)
+            End Using
+        Next
+        File.WriteAllBytes(Path.Combine(folder, "small.mp4"), New Byte(1023) {})
+        Open(finder)
+    End Sub
+
+    Private Sub ScanFolder(path As String)
+        finder.boxDirectory.Checked = True
+        finder.txtFolder.Text = path
+        finder.cboSize.Text = "> 50 MiB"
+        finder.boxVideo.Checked = True
+        finder.boxArchives.Checked = True
+        finder.btnScan.PerformClick()
+        WaitFor(Function() Not finder.AnalysisWorker.IsBusy)
+    End Sub
+
+    <Fact>
+    Public Sub DriveListHasARowWithAnImageForEachDrive()
+        Dim drives() As String = Directory.GetLogicalDrives()
+        Assert.Equal(drives, From row As ListViewItem In finder.lbDrives.Items Select row.Text)
+        Assert.Equal(drives.Length, finder.ImageList1.Images.Count)
+        Assert.Equal(Enumerable.Range(0, drives.Length), From row As ListViewItem In finder.lbDrives.Items Select row.ImageIndex)
+    End Sub
+
+    <Fact>
+    Public Sub FolderScanListsBigFilesOfTheTickedCategories()
+        ScanFolder(folder)
+
+        Assert.Equal({"big.mp4|Video", "big.zip|Archive"}, Rows(finder.lb, 0, 3).OrderBy(Function(r) r))
+        Assert.True(finder.DeleteFileToolStripMenuItem.Enabled)
+        Assert.True(finder.ExportResultsToolStripMenuItem.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub ScanChecksItsSettings()
+        finder.boxDirectory.Checked = True
+        Assert.Equal("You have not selected a filetype to detect.", Answer(AddressOf finder.btnScan.PerformClick))
+
+        finder.boxVideo.Checked = True
+        finder.txtFolder.Text = Path.Combine(WorkDir, "missing")
+        Assert.Equal("The selected directory no longer exists.", Answer(AddressOf finder.btnScan.PerformClick))
+
+        finder.boxDrive.Checked = True
+        For Each drive As ListViewItem In finder.lbDrives.Items
+            drive.Checked = False
+        Next
+        Assert.Equal("You did not select a hard drive to scan", Answer(AddressOf finder.btnScan.PerformClick))
+        Assert.False(finder.AnalysisWorker.IsBusy)
+    End Sub
+
+    <Fact>
+    Public Sub DeleteFileDeletesEverySelectedFileAndRow()
+        ScanFolder(folder)
+        For Each row As ListViewItem In finder.lb.Items
+            row.Selected = True
+        Next
+        Answer(AddressOf finder.DeleteFileToolStripMenuItem.PerformClick, "Yes")
+
+        Assert.Empty(finder.lb.Items)
+        Assert.False(File.Exists(Path.Combine(folder, "big.mp4")))
+        Assert.False(File.Exists(Path.Combine(folder, "sub", "big.zip")))
+        Assert.True(File.Exists(Path.Combine(folder, "big.mp3")))
+    End Sub
+
+    <Fact>
+    Public Sub CancelScanReturnsToTheSettings()
+        ScanFolder(folder)
+        finder.CancelScanToolStripMenuItem.PerformClick()
+
+        Assert.Equal(0, finder.Controls.GetChildIndex(finder.pnlSettings))
+        Assert.True(finder.btnScan.Enabled)
+    End Sub
+End Class
