@@ -147,7 +147,7 @@ Public Class FileRenamer
     End Sub
 
     Private Sub RemoveToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RemoveToolStripMenuItem.Click
-        For Each item As ListViewItem In lbStrings.Items
+        For Each item As ListViewItem In lbStrings.Items.Cast(Of ListViewItem).ToList()
             If item.Selected Then
                 item.Remove()
             End If
