@@ -15,8 +15,10 @@ Public Class RegistryCleanerTests
             key.CreateSubKey("Cache\Old").Close()
             key.CreateSubKey("History").Close()
             key.CreateSubKey("Excluded").Close()
-            key.CreateSubKey("Settings").SetValue("LastFile", "a.txt")
-            key.OpenSubKey("Settings", True).SetValue("Keep", "1")
+            Using settings As RegistryKey = key.CreateSubKey("Settings")
+                settings.SetValue("LastFile", "a.txt")
+                settings.SetValue("Keep", "1")
+            End Using
         End Using
     End Sub
 
