@@ -28,7 +28,7 @@ Public MustInherit Class PluginTest
         Return host
     End Function
 
-    ''' <summary>Runs the action and clicks the button on the message box it shows; returns the box's text, or Nothing.</summary>
+    ''' <summary>Runs the action and clicks the button on the (Mono) message box it shows; returns the box's text, or Nothing.</summary>
     Protected Shared Function Answer(action As Action, Optional button As String = "OK") As String
         Dim text As String = Nothing
         Dim timer As New Windows.Forms.Timer With {.Interval = 50}
