@@ -105,13 +105,16 @@ Public Module API
     End Function
 
     Public Function exclusion_exists(entry As String) As Boolean
-        Dim store As String = Path.Combine(getWorkingDirectory(), "exclusions.txt")
-        Return File.Exists(store) AndAlso File.ReadAllLines(store).Contains(entry)
+        Return File.Exists(ExclusionsFile()) AndAlso File.ReadAllLines(ExclusionsFile()).Contains(entry)
     End Function
 
     Public Sub exclusion_set(entry As String)
-        File.AppendAllText(Path.Combine(getWorkingDirectory(), "exclusions.txt"), entry & Environment.NewLine)
+        File.AppendAllText(ExclusionsFile(), entry & Environment.NewLine)
     End Sub
+
+    Private Function ExclusionsFile() As String
+        Return Path.Combine(getWorkingDirectory(), "exclusions.txt")
+    End Function
 
     ''' <summary>Appends one line to the calling plug-in's settings.</summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
