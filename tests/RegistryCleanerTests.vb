@@ -109,6 +109,19 @@ Public Class RegistryCleanerTests
     End Sub
 
     <Fact>
+    Public Sub NewScanAfterASelectionDeletesEverything()
+        Dim cleaner As RegistryCleaner.RegistryCleaner = OpenCleaner(True)
+        cleaner.btnScanRegistry.PerformClick()
+        cleaner.lbRegistry.Items(0).Selected = True
+        cleaner.btnScanRegistry.PerformClick()
+        cleaner.btnDeleteRegKeys.PerformClick()
+
+        Assert.Empty(cleaner.lbRegistry.Items)
+        Assert.False(Exists("Cache"))
+        Assert.Null(Value("LastFile"))
+    End Sub
+
+    <Fact>
     Public Sub MenuDeleteItemDeletesTheSelectedKey()
         Dim cleaner As RegistryCleaner.RegistryCleaner = OpenCleaner(True)
         cleaner.btnScanRegistry.PerformClick()

@@ -18,6 +18,7 @@ Public Class RegistryCleaner
     End Sub
 
     Private Sub BbtnScanRegistry_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnScanRegistry.Click
+        lbRegistry.SelectedItems.Clear()
         lbRegistry.Items.Clear()
         btnScanRegistry.Enabled = False
         btnDeleteRegKeys.Enabled = False
