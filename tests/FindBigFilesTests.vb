@@ -47,6 +47,14 @@ Public Class FindBigFilesTests
     End Sub
 
     <Fact>
+    Public Sub ScanGoesIntoNoLinkedFolder()
+        Process.Start("ln", $"-s ""{folder}"" ""{Path.Combine(folder, "sub", "back")}""").WaitForExit()
+        ScanFolder(folder)
+
+        Assert.Equal({Path.Combine(folder, "big.mp4"), Path.Combine(folder, "sub", "big.zip")}, Rows(finder.lb, 1).OrderBy(Function(r) r))
+    End Sub
+
+    <Fact>
     Public Sub ScanChecksItsSettings()
         finder.boxDirectory.Checked = True
         Assert.Equal("You have not selected a filetype to detect.", Answer(AddressOf finder.btnScan.PerformClick))

@@ -207,6 +207,7 @@ Public Class FindBigFiles
     Private Sub ScanFiles(ByVal rootFolder As String, ByVal fileExtension As String)
         Try
             For Each folder In Directory.GetDirectories(rootFolder)
+                If New DirectoryInfo(folder).Attributes.HasFlag(FileAttributes.ReparsePoint) Then Continue For
                 ScanFiles(folder, fileExtension)
 
                 ' Exit Sub leaves only this level. Each parent checks again after its child
