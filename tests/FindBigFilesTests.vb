@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Reflection
 Imports Xunit
 
 Public Class FindBigFilesTests
@@ -52,6 +53,29 @@ Public Class FindBigFilesTests
         ScanFolder(folder)
 
         Assert.Equal({Path.Combine(folder, "big.mp4"), Path.Combine(folder, "sub", "big.zip")}, Rows(finder.lb, 1).OrderBy(Function(r) r))
+    End Sub
+
+    <Fact>
+    Public Sub ColumnClickSortsBySizeAndByDate()
+        Using file As New FileStream(Path.Combine(folder, "huge.mkv"), FileMode.Create)
+            file.SetLength(150L * 1024 * 1024)
+        End Using
+        File.SetLastWriteTime(Path.Combine(folder, "huge.mkv"), #6/30/2024#)
+        File.SetLastWriteTime(Path.Combine(folder, "sub", "big.zip"), #12/1/2025#)
+        File.SetLastWriteTime(Path.Combine(folder, "big.mp4"), #1/15/2026#)
+        ScanFolder(folder)
+
+        ClickColumn(2)
+        Assert.Equal("huge.mkv", Rows(finder.lb, 0).Last())
+        ClickColumn(2)
+        Assert.Equal("huge.mkv", Rows(finder.lb, 0).First())
+        ClickColumn(4)
+        Assert.Equal({"huge.mkv", "big.zip", "big.mp4"}, Rows(finder.lb, 0))
+    End Sub
+
+    ''' <summary>Raises the list's ColumnClick as a click on the header does.</summary>
+    Private Sub ClickColumn(column As Integer)
+        GetType(ListView).GetMethod("OnColumnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(finder.lb, {New ColumnClickEventArgs(column)})
     End Sub
 
     <Fact>

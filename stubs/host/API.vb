@@ -136,7 +136,7 @@ Public Module API
         Return Path.Combine(getWorkingDirectory(), plugin.GetName().Name & ".settings")
     End Function
 
-    ''' <summary>Sorts by the clicked column's text; a second click on it reverses the order.</summary>
+    ''' <summary>Sorts by the clicked column's dates, leading numbers or text; a second click on it reverses the order.</summary>
     Public Sub sort_plugin_listview(list As ListView, e As ColumnClickEventArgs)
         Dim sorter As RowSorter = TryCast(list.ListViewItemSorter, RowSorter)
         If sorter IsNot Nothing AndAlso sorter.Column = e.Column Then
@@ -154,8 +154,22 @@ Public Module API
         Public Descending As Boolean
 
         Public Function Compare(x As Object, y As Object) As Integer Implements IComparer.Compare
-            Dim order As Integer = String.Compare(CType(x, ListViewItem).SubItems(Column).Text, CType(y, ListViewItem).SubItems(Column).Text)
+            Dim a As String = CType(x, ListViewItem).SubItems(Column).Text, b As String = CType(y, ListViewItem).SubItems(Column).Text
+            Dim dateA, dateB As Date, numberA, numberB As Double
+            Dim order As Integer
+            If Date.TryParse(a, dateA) AndAlso Date.TryParse(b, dateB) Then
+                order = dateA.CompareTo(dateB)
+            ElseIf LeadingNumber(a, numberA) AndAlso LeadingNumber(b, numberB) Then
+                order = numberA.CompareTo(numberB)
+            Else
+                order = String.Compare(a, b)
+            End If
             Return If(Descending, -order, order)
+        End Function
+
+        ''' <summary>"71,680.00KiB" gives 71680, read in the current culture.</summary>
+        Private Shared Function LeadingNumber(text As String, ByRef number As Double) As Boolean
+            Return Double.TryParse(Regex.Match(text, "^\d[\d\W]*").Value, number)
         End Function
     End Class
 
