@@ -34,7 +34,7 @@ Public Class FileRenamerTests
         AddRule("Photo_", "Holiday-")
         renamer.txtPath.Text = folder
 
-        Assert.Equal("4 files were renamed.", Answer(AddressOf renamer.btnScan.PerformClick))
+        Assert.Equal("2 files were renamed.", Answer(AddressOf renamer.btnScan.PerformClick))
         Assert.Equal({"Holiday-1.jpg", "notes.txt"}, Directory.GetFiles(folder).Select(AddressOf Path.GetFileName).OrderBy(Function(n) n))
         Assert.Equal({"Holiday-2.jpg"}, Directory.GetFiles(Path.Combine(folder, "IMG sub")).Select(AddressOf Path.GetFileName))
     End Sub

@@ -87,7 +87,7 @@ Public Class FileRenamer
                 ScanFiles(dir, fileExtension)
             Next
             For Each f As String In IO.Directory.GetFiles(rootFolder, fileExtension)
-
+                Dim renamed As Boolean = False
                 For Each k As ListViewItem In lbStrings.Items
                     If Path.GetFileName(f).Contains(k.SubItems(0).Text) Then
                         Dim new_filename As String = Path.GetFileName(f).Replace(k.SubItems(0).Text, k.SubItems(1).Text)
@@ -97,9 +97,9 @@ Public Class FileRenamer
                         ' then match against the already renamed file, which means rules apply in
                         ' list order.
                         f = Path.Combine(Path.GetDirectoryName(f), new_filename)
-                        ' This counts every rule applied, so a file changed by two rules counts
-                        ' twice.
-                        files_renamed = files_renamed + 1
+                        ' A file counts once, at its first rename, however many rules change it.
+                        If Not renamed Then files_renamed = files_renamed + 1
+                        renamed = True
                         Application.DoEvents()
 
                     End If
