@@ -40,9 +40,12 @@ Public Class FindBigFilesTests
 
     <Fact>
     Public Sub FolderScanListsBigFilesOfTheTickedCategories()
+        Using file As New FileStream(Path.Combine(folder, "HOLIDAY.MP4"), FileMode.Create)
+            file.SetLength(60L * 1024 * 1024)
+        End Using
         ScanFolder(folder)
 
-        Assert.Equal({"big.mp4|Video", "big.zip|Archive"}, Rows(finder.lb, 0, 3).OrderBy(Function(r) r))
+        Assert.Equal({"HOLIDAY.MP4|Video", "big.mp4|Video", "big.zip|Archive"}, Rows(finder.lb, 0, 3).OrderBy(Function(r) r, StringComparer.Ordinal))
         Assert.True(finder.DeleteFileToolStripMenuItem.Enabled)
         Assert.True(finder.ExportResultsToolStripMenuItem.Enabled)
     End Sub

@@ -220,10 +220,11 @@ Public Class FindBigFiles
             ' A failure on one file, for example one removed since listing, skips the rest of the
             ' files in this folder.
             For Each File As String In Directory.GetFiles(rootFolder, fileExtension)
+                ' The extensions are tested on the name in lower case, so ".JPG" matches ".jpg".
+                Dim lower_name As String = File.ToLowerInvariant()
 
                 If boxPictures.Checked Then
-                    ' EndsWith here is case-sensitive, so a name ending in ".JPG" does not match.
-                    If File.EndsWith(".jpg") Or File.EndsWith(".jpeg") Or File.EndsWith(".raw") Or File.EndsWith(".bmp") Or File.EndsWith(".gif") Or File.EndsWith(".png") Then
+                    If lower_name.EndsWith(".jpg") Or lower_name.EndsWith(".jpeg") Or lower_name.EndsWith(".raw") Or lower_name.EndsWith(".bmp") Or lower_name.EndsWith(".gif") Or lower_name.EndsWith(".png") Then
                         ' The comparison is strictly greater, so a file of exactly 100 MiB is left
                         ' out of "> 100 MiB".
                         If GetSizeMiB(File) > size_in_mebibytes Then
@@ -233,7 +234,7 @@ Public Class FindBigFiles
                 End If
 
                 If boxVideo.Checked Then
-                    If File.EndsWith(".wmv") Or File.EndsWith(".mp4") Or File.EndsWith(".mkv") Or File.EndsWith(".webm") Or File.EndsWith(".avi") Or File.EndsWith(".flv") Or File.EndsWith(".mov") Then
+                    If lower_name.EndsWith(".wmv") Or lower_name.EndsWith(".mp4") Or lower_name.EndsWith(".mkv") Or lower_name.EndsWith(".webm") Or lower_name.EndsWith(".avi") Or lower_name.EndsWith(".flv") Or lower_name.EndsWith(".mov") Then
                         If GetSizeMiB(File) > size_in_mebibytes Then
                             AddFile(File, get_string("Video"))
                         End If
@@ -243,7 +244,7 @@ Public Class FindBigFiles
                 If boxMusic.Checked Then
                     ' ".webm" is also in the video list, so with both boxes ticked the same file
                     ' is added twice, once per category.
-                    If File.EndsWith(".wma") Or File.EndsWith(".mp3") Or File.EndsWith(".wav") Or File.EndsWith(".webm") Or File.EndsWith(".flac") Or File.EndsWith(".m4a") Then
+                    If lower_name.EndsWith(".wma") Or lower_name.EndsWith(".mp3") Or lower_name.EndsWith(".wav") Or lower_name.EndsWith(".webm") Or lower_name.EndsWith(".flac") Or lower_name.EndsWith(".m4a") Then
                         If GetSizeMiB(File) > size_in_mebibytes Then
                             AddFile(File, get_string("Music"))
                         End If
@@ -251,7 +252,7 @@ Public Class FindBigFiles
                 End If
 
                 If boxArchives.Checked Then
-                    If File.EndsWith(".zip") Or File.EndsWith(".7z") Or File.EndsWith(".rar") Or File.EndsWith(".tar.gz") Or File.EndsWith(".gzip") Then
+                    If lower_name.EndsWith(".zip") Or lower_name.EndsWith(".7z") Or lower_name.EndsWith(".rar") Or lower_name.EndsWith(".tar.gz") Or lower_name.EndsWith(".gzip") Then
                         If GetSizeMiB(File) > size_in_mebibytes Then
                             AddFile(File, get_string("Archive"))
                         End If
