@@ -10,14 +10,18 @@ Public Class FindBigFilesTests
 
     Public Sub New()
         Directory.CreateDirectory(Path.Combine(folder, "sub"))
-        ' Sparse files: the size without the disk space.
         For Each name As String In {"big.mp4", "big.mp3", Path.Combine("sub", "big.zip")}
-            Using file As New FileStream(Path.Combine(folder, name), FileMode.Create)
-                file.SetLength(60L * 1024 * 1024)
-            End Using
+            MakeFile(name, 60)
         Next
         File.WriteAllBytes(Path.Combine(folder, "small.mp4"), New Byte(1023) {})
         Open(finder)
+    End Sub
+
+    ''' <summary>A sparse file in the folder: the size without the disk space.</summary>
+    Private Sub MakeFile(name As String, mebibytes As Long)
+        Using file As New FileStream(Path.Combine(folder, name), FileMode.Create)
+            file.SetLength(mebibytes * 1024 * 1024)
+        End Using
     End Sub
 
     Private Sub ScanFolder(path As String)
@@ -40,9 +44,7 @@ Public Class FindBigFilesTests
 
     <Fact>
     Public Sub FolderScanListsBigFilesOfTheTickedCategories()
-        Using file As New FileStream(Path.Combine(folder, "HOLIDAY.MP4"), FileMode.Create)
-            file.SetLength(60L * 1024 * 1024)
-        End Using
+        MakeFile("HOLIDAY.MP4", 60)
         ScanFolder(folder)
 
         Assert.Equal({"HOLIDAY.MP4|Video", "big.mp4|Video", "big.zip|Archive"}, Rows(finder.lb, 0, 3).OrderBy(Function(r) r, StringComparer.Ordinal))
@@ -60,9 +62,7 @@ Public Class FindBigFilesTests
 
     <Fact>
     Public Sub ColumnClickSortsBySizeAndByDate()
-        Using file As New FileStream(Path.Combine(folder, "huge.mkv"), FileMode.Create)
-            file.SetLength(150L * 1024 * 1024)
-        End Using
+        MakeFile("huge.mkv", 150)
         File.SetLastWriteTime(Path.Combine(folder, "huge.mkv"), #6/30/2024#)
         File.SetLastWriteTime(Path.Combine(folder, "sub", "big.zip"), #12/1/2025#)
         File.SetLastWriteTime(Path.Combine(folder, "big.mp4"), #1/15/2026#)
