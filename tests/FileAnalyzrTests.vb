@@ -21,7 +21,15 @@ Public Class FileAnalyzrTests
     End Sub
 
     <Fact>
-    Public Sub MissingFileLeavesTheCrcEmpty()
-        Assert.Equal("", New FileAnalyzr.FileAnalyzr().GetCRC32(Path.Combine(WorkDir, "missing.txt")))
+    Public Sub FileThatCannotBeOpenedLeavesTheHashesEmpty()
+        Dim analyzr As New FileAnalyzr.FileAnalyzr
+        Assert.Equal("", analyzr.GetCRC32(Path.Combine(WorkDir, "missing.txt")))
+
+        ' Another program holds the file open and shares it with no one.
+        Dim file As String = Path.Combine(WorkDir, "locked.txt")
+        IO.File.WriteAllText(file, "locked")
+        Using IO.File.Open(file, FileMode.Open, FileAccess.ReadWrite, FileShare.None)
+            Assert.Equal({"", "", "", ""}, {analyzr.GetMD5(file), analyzr.GetSHA1(file), analyzr.GetSHA256(file), analyzr.GetCRC32(file)})
+        End Using
     End Sub
 End Class

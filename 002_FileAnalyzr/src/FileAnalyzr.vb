@@ -132,7 +132,14 @@ Public Class FileAnalyzr
         End If
 
         Dim fileLocation As String = file_name
-        Dim file As System.IO.FileStream = IO.File.OpenRead(fileLocation)
+        Dim file As System.IO.FileStream
+        Try
+            file = IO.File.OpenRead(fileLocation)
+        Catch ex As Exception
+            ' A file that can't be opened, locked by another program or unreadable, leaves the box
+            ' empty, as in GetCRC32.
+            Return ""
+        End Try
         file.Position = 0
         Dim hashValue() As Byte = hasher.ComputeHash(file)
         Dim hash_result = PrintByteArray(hashValue)
