@@ -18,12 +18,12 @@ Public Class FileAnalyzr
             txtSize.Text = GetSize(path)
             txtSizeKB.Text = GetSizeKB(path)
             ' Hidden is tested first, so a file that is both hidden and read-only shows "Hidden".
-            ' If none of the three flags is set, the box keeps its earlier text.
+            ' Any other file, such as one with only Archive set, shows "Normal".
             If (IO.File.GetAttributes(path) And IO.FileAttributes.Hidden) = IO.FileAttributes.Hidden Then
                 txtAttribute.Text = "Hidden"
             ElseIf (IO.File.GetAttributes(path) And IO.FileAttributes.ReadOnly) = IO.FileAttributes.ReadOnly Then
                 txtAttribute.Text = "Read Only"
-            ElseIf (IO.File.GetAttributes(path) And IO.FileAttributes.Normal) = IO.FileAttributes.Normal Then
+            Else
                 txtAttribute.Text = "Normal"
             End If
             Dim dtAccess As Date
