@@ -40,6 +40,24 @@ Public Class FileRenamerTests
     End Sub
 
     <Fact>
+    Public Sub RenameThatFailsIsLoggedAndTheRoutineGoesOn()
+        Dim folder As String = Path.Combine(WorkDir, "photos")
+        Directory.CreateDirectory(folder)
+        For Each name As String In {"IMG_1.jpg", "IMG_2.jpg", "Photo_1.jpg"}
+            File.WriteAllText(Path.Combine(folder, name), name)
+        Next
+        OpenRenamer()
+        AddRule("IMG", "Photo")
+        AddRule("IMG_", "Scan_")
+        renamer.txtPath.Text = folder
+
+        ' IMG_1.jpg can't become Photo_1.jpg, which exists, so the second rule makes it Scan_1.jpg.
+        Assert.Equal("2 files were renamed.", Answer(AddressOf renamer.btnScan.PerformClick))
+        Assert.Equal({"Photo_1.jpg", "Photo_2.jpg", "Scan_1.jpg"}, Directory.GetFiles(folder).Select(AddressOf Path.GetFileName).OrderBy(Function(n) n))
+        Assert.Contains("Photo_1.jpg", File.ReadAllText(Path.Combine(WorkDir, "errors.log")))
+    End Sub
+
+    <Fact>
     Public Sub RoutineChecksFolderAndRules()
         OpenRenamer()
         renamer.txtPath.Text = Path.Combine(WorkDir, "missing")

@@ -78,8 +78,8 @@ Public Class FileRenamer
     End Sub
 
     Private Sub ScanFiles(ByVal rootFolder As String, ByVal fileExtension As String)
-        ' Any exception silently ends the scan of this folder, and renames already done stay in
-        ' place.
+        ' A folder that can't be read goes to the host's error log, and renames already done stay
+        ' in place.
         Try
             ' Subfolders are scanned before this folder's files. Folder names themselves are never
             ' renamed.
@@ -92,14 +92,20 @@ Public Class FileRenamer
                     If Path.GetFileName(f).Contains(k.SubItems(0).Text) Then
                         Dim new_filename As String = Path.GetFileName(f).Replace(k.SubItems(0).Text, k.SubItems(1).Text)
 
-                        My.Computer.FileSystem.RenameFile(f, new_filename)
-                        ' RenameFile takes only the new name, so f is rebuilt here. Later rules
-                        ' then match against the already renamed file, which means rules apply in
-                        ' list order.
-                        f = Path.Combine(Path.GetDirectoryName(f), new_filename)
-                        ' A file counts once, at its first rename, however many rules change it.
-                        If Not renamed Then files_renamed = files_renamed + 1
-                        renamed = True
+                        ' A rename that fails, for example onto a name that exists, goes to the
+                        ' host's error log; the file keeps its name and the next rules still apply.
+                        Try
+                            My.Computer.FileSystem.RenameFile(f, new_filename)
+                            ' RenameFile takes only the new name, so f is rebuilt here. Later rules
+                            ' then match against the already renamed file, which means rules apply in
+                            ' list order.
+                            f = Path.Combine(Path.GetDirectoryName(f), new_filename)
+                            ' A file counts once, at its first rename, however many rules change it.
+                            If Not renamed Then files_renamed = files_renamed + 1
+                            renamed = True
+                        Catch ex As Exception
+                            API.write_error(ex)
+                        End Try
                         Application.DoEvents()
 
                     End If
@@ -107,7 +113,7 @@ Public Class FileRenamer
 
             Next
         Catch ex As Exception
-
+            API.write_error(ex)
         End Try
 
     End Sub
