@@ -68,9 +68,10 @@ Public Class FileRenamerTests
     End Sub
 
     <Fact>
-    Public Sub AddRuleRefusesInvalidCharactersAndExactDuplicates()
+    Public Sub AddRuleRefusesInvalidCharactersAnEmptyOriginalAndExactDuplicates()
         OpenRenamer()
         Assert.Equal("Your replacement rule contains invalid characters.", AddRule("a/b", "c"))
+        Assert.Equal("Your replacement rule contains invalid characters.", AddRule("", "c"))
         Assert.Null(AddRule("IMG", "Photo"))
         Assert.Equal("A matching replacement rule already exists.", AddRule("IMG", "Photo"))
         Assert.Null(AddRule("IMG", "Picture"))

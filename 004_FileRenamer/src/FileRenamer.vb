@@ -38,7 +38,8 @@ Public Class FileRenamer
     End Function
 
     Private Sub btnAddRule_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddRule.Click
-        If Not ValidString(txtOriginalString.Text) Or Not ValidString(txtNewString.Text) Then
+        ' An empty original would match every name and can't be replaced, so it is refused too.
+        If txtOriginalString.Text = "" Or Not ValidString(txtOriginalString.Text) Or Not ValidString(txtNewString.Text) Then
             MessageBox.Show(get_string("Your replacement rule contains invalid characters."))
             Exit Sub
         End If
