@@ -132,12 +132,13 @@ Public Class FileRenamer
     End Function
 
     Private Sub btnBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowse.Click
-        Dim dlg As New FolderBrowserDialog
+        Using dlg As New FolderBrowserDialog
 
-        dlg.ShowNewFolderButton = False
-        If dlg.ShowDialog = DialogResult.OK Then
-            txtPath.Text = dlg.SelectedPath
-        End If
+            dlg.ShowNewFolderButton = False
+            If dlg.ShowDialog = DialogResult.OK Then
+                txtPath.Text = dlg.SelectedPath
+            End If
+        End Using
     End Sub
 
     Private Sub txtOriginalString_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtOriginalString.Click
