@@ -195,6 +195,8 @@ Public Class FindBigFiles
 
     Private Sub AnalysisWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles AnalysisWorker.DoWork
         For Each scandir As String In DirectCast(e.Argument, List(Of String))
+            ' A cancel during one drive leaves the drives after it unscanned.
+            If AnalysisWorker.CancellationPending Then Exit For
             ScanFiles(scandir, "*.*")
         Next
     End Sub
