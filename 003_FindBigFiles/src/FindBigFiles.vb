@@ -243,9 +243,9 @@ Public Class FindBigFiles
                     End If
                 End If
 
-                If boxMusic.Checked Then
-                    ' ".webm" is also in the video list, so with both boxes ticked the same file
-                    ' is added twice, once per category.
+                ' ".webm" is also in the video list, so with both boxes ticked the file is listed
+                ' once, as a video.
+                If boxMusic.Checked And Not (boxVideo.Checked And lower_name.EndsWith(".webm")) Then
                     If lower_name.EndsWith(".wma") Or lower_name.EndsWith(".mp3") Or lower_name.EndsWith(".wav") Or lower_name.EndsWith(".webm") Or lower_name.EndsWith(".flac") Or lower_name.EndsWith(".m4a") Then
                         If GetSizeMiB(File) > size_in_mebibytes Then
                             AddFile(File, get_string("Music"))
