@@ -9,15 +9,14 @@ Public Class RegistryCleaner
     Dim itm As ListViewItem
 
     ''' <summary>
-    ''' Runs on MouseMove despite its name; moving focus to the list keeps the read-only description
-    ''' from showing a selection.
+    ''' Moving focus to the list keeps the read-only description from showing a selection.
     ''' </summary>
-    Private Sub txtRegistryDescription_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtRegistryDescription.MouseMove
+    Private Sub txtRegistryDescription_MouseMove(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtRegistryDescription.MouseMove
         lbRegistry.Focus()
         txtRegistryDescription.DeselectAll()
     End Sub
 
-    Private Sub BbtnScanRegistry_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnScanRegistry.Click
+    Private Sub btnScanRegistry_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnScanRegistry.Click
         lbRegistry.SelectedItems.Clear()
         lbRegistry.Items.Clear()
         btnScanRegistry.Enabled = False
@@ -72,9 +71,9 @@ Public Class RegistryCleaner
 
     Public Sub return_keys()
         Try
-            Dim item As List(Of ListViewItem) = New List(Of ListViewItem)(GetWinappRegistryValues)
+            Dim items As List(Of ListViewItem) = New List(Of ListViewItem)(GetWinappRegistryValues)
             Dim counter As Integer = 0
-            For Each lvi As ListViewItem In item
+            For Each lvi As ListViewItem In items
                 If exclusion_exists(lvi.SubItems(1).Text) = False Then
                     lbRegistry.Items.Add(lvi)
                 End If
