@@ -24,13 +24,13 @@ Partial Class FileAnalyzr
     Private Sub InitializeComponent()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
         Me.txtPath = New System.Windows.Forms.TextBox()
-        Me.Button1 = New System.Windows.Forms.Button()
+        Me.btnBrowse = New System.Windows.Forms.Button()
         Me.txtCRC32 = New System.Windows.Forms.TextBox()
         Me.Label4 = New System.Windows.Forms.Label()
         Me.Label10 = New System.Windows.Forms.Label()
         Me.txtSHA256 = New System.Windows.Forms.TextBox()
         Me.Label9 = New System.Windows.Forms.Label()
-        Me.txtShA1 = New System.Windows.Forms.TextBox()
+        Me.txtSHA1 = New System.Windows.Forms.TextBox()
         Me.txtAttribute = New System.Windows.Forms.TextBox()
         Me.Label8 = New System.Windows.Forms.Label()
         Me.txtWritten = New System.Windows.Forms.TextBox()
@@ -52,13 +52,13 @@ Partial Class FileAnalyzr
         '
         Me.GroupBox1.BackColor = System.Drawing.Color.Transparent
         Me.GroupBox1.Controls.Add(Me.txtPath)
-        Me.GroupBox1.Controls.Add(Me.Button1)
+        Me.GroupBox1.Controls.Add(Me.btnBrowse)
         Me.GroupBox1.Controls.Add(Me.txtCRC32)
         Me.GroupBox1.Controls.Add(Me.Label4)
         Me.GroupBox1.Controls.Add(Me.Label10)
         Me.GroupBox1.Controls.Add(Me.txtSHA256)
         Me.GroupBox1.Controls.Add(Me.Label9)
-        Me.GroupBox1.Controls.Add(Me.txtShA1)
+        Me.GroupBox1.Controls.Add(Me.txtSHA1)
         Me.GroupBox1.Controls.Add(Me.txtAttribute)
         Me.GroupBox1.Controls.Add(Me.Label8)
         Me.GroupBox1.Controls.Add(Me.txtWritten)
@@ -94,16 +94,16 @@ Partial Class FileAnalyzr
         Me.txtPath.Size = New System.Drawing.Size(565, 23)
         Me.txtPath.TabIndex = 57
         '
-        'Button1
+        'btnBrowse
         '
-        Me.Button1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Button1.ForeColor = System.Drawing.Color.Black
-        Me.Button1.Location = New System.Drawing.Point(580, 13)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(70, 23)
-        Me.Button1.TabIndex = 58
-        Me.Button1.Text = "Browse..."
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.btnBrowse.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnBrowse.ForeColor = System.Drawing.Color.Black
+        Me.btnBrowse.Location = New System.Drawing.Point(580, 13)
+        Me.btnBrowse.Name = "btnBrowse"
+        Me.btnBrowse.Size = New System.Drawing.Size(70, 23)
+        Me.btnBrowse.TabIndex = 58
+        Me.btnBrowse.Text = "Browse..."
+        Me.btnBrowse.UseVisualStyleBackColor = True
         '
         'txtCRC32
         '
@@ -165,17 +165,17 @@ Partial Class FileAnalyzr
         Me.Label9.TabIndex = 17
         Me.Label9.Text = "SHA1 Checksum:"
         '
-        'txtShA1
+        'txtSHA1
         '
-        Me.txtShA1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.txtSHA1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.txtShA1.BackColor = System.Drawing.Color.White
-        Me.txtShA1.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtShA1.Location = New System.Drawing.Point(110, 73)
-        Me.txtShA1.Name = "txtShA1"
-        Me.txtShA1.ReadOnly = True
-        Me.txtShA1.Size = New System.Drawing.Size(540, 22)
-        Me.txtShA1.TabIndex = 18
+        Me.txtSHA1.BackColor = System.Drawing.Color.White
+        Me.txtSHA1.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtSHA1.Location = New System.Drawing.Point(110, 73)
+        Me.txtSHA1.Name = "txtSHA1"
+        Me.txtSHA1.ReadOnly = True
+        Me.txtSHA1.Size = New System.Drawing.Size(540, 22)
+        Me.txtSHA1.TabIndex = 18
         '
         'txtAttribute
         '
@@ -355,7 +355,7 @@ Partial Class FileAnalyzr
     Friend WithEvents Label10 As System.Windows.Forms.Label
     Friend WithEvents txtSHA256 As System.Windows.Forms.TextBox
     Friend WithEvents Label9 As System.Windows.Forms.Label
-    Friend WithEvents txtShA1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSHA1 As System.Windows.Forms.TextBox
     Friend WithEvents txtAttribute As System.Windows.Forms.TextBox
     Friend WithEvents Label8 As System.Windows.Forms.Label
     Friend WithEvents txtWritten As System.Windows.Forms.TextBox
@@ -370,7 +370,7 @@ Partial Class FileAnalyzr
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents txtMD5 As System.Windows.Forms.TextBox
     Friend WithEvents Label2 As System.Windows.Forms.Label
-    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents btnBrowse As System.Windows.Forms.Button
     Friend WithEvents txtPath As System.Windows.Forms.TextBox
     Friend WithEvents txtCRC32 As System.Windows.Forms.TextBox
     Friend WithEvents Label4 As System.Windows.Forms.Label

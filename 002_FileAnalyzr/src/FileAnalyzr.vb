@@ -2,7 +2,7 @@ Imports System.Security.Cryptography
 Public Class FileAnalyzr
 
     Dim path As String
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub btnBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowse.Click
         Cursor = Cursors.WaitCursor
         Dim ofile As New OpenFileDialog
 
@@ -12,7 +12,7 @@ Public Class FileAnalyzr
             txtPath.Text = ofile.FileName
             path = txtPath.Text
             txtMD5.Text = GetMD5(path)
-            txtShA1.Text = GetSHA1(path)
+            txtSHA1.Text = GetSHA1(path)
             txtSHA256.Text = GetSHA256(path)
             txtCRC32.Text = GetCRC32(path)
             txtSize.Text = GetSize(path)
@@ -41,7 +41,7 @@ Public Class FileAnalyzr
         Cursor = Cursors.Default
     End Sub
 
-    Private Sub Form1(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FileAnalyzr_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         System_Ninja.API.translate_form(Me)
     End Sub
 
