@@ -26,17 +26,9 @@ Public Class FileAnalyzr
             Else
                 txtAttribute.Text = "Normal"
             End If
-            Dim dtAccess As Date
-            dtAccess = IO.File.GetLastAccessTime(path)
-            txtAccess.Text = dtAccess
-
-            Dim dtCreate As Date
-            dtCreate = IO.File.GetCreationTime(path)
-            txtCreate.Text = dtCreate
-
-            Dim dtWrote As Date
-            dtWrote = IO.File.GetLastWriteTime(path)
-            txtWritten.Text = dtWrote
+            txtAccess.Text = IO.File.GetLastAccessTime(path)
+            txtCreate.Text = IO.File.GetCreationTime(path)
+            txtWritten.Text = IO.File.GetLastWriteTime(path)
         End If
         Cursor = Cursors.Default
     End Sub
@@ -131,10 +123,9 @@ Public Class FileAnalyzr
             Return False
         End If
 
-        Dim fileLocation As String = file_name
         Dim file As System.IO.FileStream
         Try
-            file = IO.File.OpenRead(fileLocation)
+            file = IO.File.OpenRead(file_name)
         Catch ex As Exception
             ' A file that can't be opened, locked by another program or unreadable, leaves the box
             ' empty, as in GetCRC32.
