@@ -47,7 +47,7 @@ Public Class FindBigFilesTests
         MakeFile("HOLIDAY.MP4", 60)
         ScanFolder(folder)
 
-        Assert.Equal({"HOLIDAY.MP4|Video", "big.mp4|Video", "big.zip|Archive"}, Rows(finder.lb, 0, 3).OrderBy(Function(r) r, StringComparer.Ordinal))
+        Assert.Equal({"HOLIDAY.MP4|Video", "big.mp4|Video", "big.zip|Archive"}, Rows(finder.lbFiles, 0, 3).OrderBy(Function(r) r, StringComparer.Ordinal))
         Assert.True(finder.DeleteFileToolStripMenuItem.Enabled)
         Assert.True(finder.ExportResultsToolStripMenuItem.Enabled)
     End Sub
@@ -57,7 +57,7 @@ Public Class FindBigFilesTests
         Process.Start("ln", $"-s ""{folder}"" ""{Path.Combine(folder, "sub", "back")}""").WaitForExit()
         ScanFolder(folder)
 
-        Assert.Equal({Path.Combine(folder, "big.mp4"), Path.Combine(folder, "sub", "big.zip")}, Rows(finder.lb, 1).OrderBy(Function(r) r))
+        Assert.Equal({Path.Combine(folder, "big.mp4"), Path.Combine(folder, "sub", "big.zip")}, Rows(finder.lbFiles, 1).OrderBy(Function(r) r))
     End Sub
 
     <Fact>
@@ -69,16 +69,16 @@ Public Class FindBigFilesTests
         ScanFolder(folder)
 
         ClickColumn(2)
-        Assert.Equal("huge.mkv", Rows(finder.lb, 0).Last())
+        Assert.Equal("huge.mkv", Rows(finder.lbFiles, 0).Last())
         ClickColumn(2)
-        Assert.Equal("huge.mkv", Rows(finder.lb, 0).First())
+        Assert.Equal("huge.mkv", Rows(finder.lbFiles, 0).First())
         ClickColumn(4)
-        Assert.Equal({"huge.mkv", "big.zip", "big.mp4"}, Rows(finder.lb, 0))
+        Assert.Equal({"huge.mkv", "big.zip", "big.mp4"}, Rows(finder.lbFiles, 0))
     End Sub
 
     ''' <summary>Raises the list's ColumnClick as a click on the header does.</summary>
     Private Sub ClickColumn(column As Integer)
-        GetType(ListView).GetMethod("OnColumnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(finder.lb, {New ColumnClickEventArgs(column)})
+        GetType(ListView).GetMethod("OnColumnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(finder.lbFiles, {New ColumnClickEventArgs(column)})
     End Sub
 
     <Fact>
@@ -101,12 +101,12 @@ Public Class FindBigFilesTests
     <Fact>
     Public Sub DeleteFileDeletesEverySelectedFileAndRow()
         ScanFolder(folder)
-        For Each row As ListViewItem In finder.lb.Items
+        For Each row As ListViewItem In finder.lbFiles.Items
             row.Selected = True
         Next
         Answer(AddressOf finder.DeleteFileToolStripMenuItem.PerformClick, "Yes")
 
-        Assert.Empty(finder.lb.Items)
+        Assert.Empty(finder.lbFiles.Items)
         Assert.False(File.Exists(Path.Combine(folder, "big.mp4")))
         Assert.False(File.Exists(Path.Combine(folder, "sub", "big.zip")))
         Assert.True(File.Exists(Path.Combine(folder, "big.mp3")))

@@ -31,7 +31,7 @@ Partial Class FindBigFiles
         Me.boxPictures = New System.Windows.Forms.CheckBox()
         Me.lbDrives = New System.Windows.Forms.ListView()
         Me.ImageList1 = New System.Windows.Forms.ImageList(Me.components)
-        Me.lb = New System.Windows.Forms.ListView()
+        Me.lbFiles = New System.Windows.Forms.ListView()
         Me.ColumnHeader1 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
         Me.ColumnHeader2 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
         Me.ColumnHeader3 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
@@ -152,24 +152,24 @@ Partial Class FindBigFiles
         Me.ImageList1.ImageSize = New System.Drawing.Size(16, 16)
         Me.ImageList1.TransparentColor = System.Drawing.Color.Transparent
         '
-        'lb
+        'lbFiles
         '
-        Me.lb.BackColor = System.Drawing.Color.White
-        Me.lb.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.lb.CheckBoxes = True
-        Me.lb.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader1, Me.ColumnHeader2, Me.ColumnHeader3, Me.ColumnHeader4, Me.ColumnHeader5})
-        Me.lb.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.lb.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lb.ForeColor = System.Drawing.Color.Black
-        Me.lb.FullRowSelect = True
-        Me.lb.GridLines = True
-        Me.lb.HideSelection = False
-        Me.lb.Location = New System.Drawing.Point(0, 24)
-        Me.lb.Name = "lb"
-        Me.lb.Size = New System.Drawing.Size(381, 260)
-        Me.lb.TabIndex = 19
-        Me.lb.UseCompatibleStateImageBehavior = False
-        Me.lb.View = System.Windows.Forms.View.Details
+        Me.lbFiles.BackColor = System.Drawing.Color.White
+        Me.lbFiles.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lbFiles.CheckBoxes = True
+        Me.lbFiles.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader1, Me.ColumnHeader2, Me.ColumnHeader3, Me.ColumnHeader4, Me.ColumnHeader5})
+        Me.lbFiles.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.lbFiles.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lbFiles.ForeColor = System.Drawing.Color.Black
+        Me.lbFiles.FullRowSelect = True
+        Me.lbFiles.GridLines = True
+        Me.lbFiles.HideSelection = False
+        Me.lbFiles.Location = New System.Drawing.Point(0, 24)
+        Me.lbFiles.Name = "lbFiles"
+        Me.lbFiles.Size = New System.Drawing.Size(381, 260)
+        Me.lbFiles.TabIndex = 19
+        Me.lbFiles.UseCompatibleStateImageBehavior = False
+        Me.lbFiles.View = System.Windows.Forms.View.Details
         '
         'ColumnHeader1
         '
@@ -197,7 +197,7 @@ Partial Class FindBigFiles
         '
         'pnlScan
         '
-        Me.pnlScan.Controls.Add(Me.lb)
+        Me.pnlScan.Controls.Add(Me.lbFiles)
         Me.pnlScan.Controls.Add(Me.MenuStrip1)
         Me.pnlScan.Location = New System.Drawing.Point(451, 0)
         Me.pnlScan.Name = "pnlScan"
@@ -354,7 +354,7 @@ Partial Class FindBigFiles
 
     End Sub
 
-    Friend WithEvents lb As ListView
+    Friend WithEvents lbFiles As ListView
     Friend WithEvents ColumnHeader1 As ColumnHeader
     Friend WithEvents ColumnHeader2 As ColumnHeader
     Friend WithEvents ColumnHeader3 As ColumnHeader

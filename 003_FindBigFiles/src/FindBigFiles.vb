@@ -92,9 +92,8 @@ Public Class FindBigFiles
         Dim scanlist As List(Of String) = New List(Of String)
 
         If boxDrive.Checked Then
-            For Each lb As ListViewItem In lbDrives.CheckedItems
-                Dim item = lb.SubItems(0).Text
-                scanlist.Add(item)
+            For Each drive As ListViewItem In lbDrives.CheckedItems
+                scanlist.Add(drive.SubItems(0).Text)
             Next
         Else
             If IO.Directory.Exists(txtFolder.Text) Then
@@ -106,7 +105,7 @@ Public Class FindBigFiles
         End If
 
         Me.Cursor = Cursors.WaitCursor
-        lb.Items.Clear()
+        lbFiles.Items.Clear()
         btnScan.Enabled = False
         DeleteFileToolStripMenuItem.Enabled = False
         ExportResultsToolStripMenuItem.Enabled = False
@@ -149,8 +148,8 @@ Public Class FindBigFiles
         Return info.Length / 1024 / 1024
     End Function
 
-    Private Sub lb_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lb.SelectedIndexChanged
-        If lb.SelectedItems.Count > 0 Then
+    Private Sub lbFiles_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lbFiles.SelectedIndexChanged
+        If lbFiles.SelectedItems.Count > 0 Then
             DeleteFileToolStripMenuItem.Enabled = True
         Else
             DeleteFileToolStripMenuItem.Enabled = False
@@ -169,7 +168,7 @@ Public Class FindBigFiles
         DeleteFileToolStripMenuItem.Enabled = False
         Me.Cursor = Cursors.WaitCursor
         Dim indx As Integer = 0
-        For Each itm As ListViewItem In lb.Items.Cast(Of ListViewItem).ToList()
+        For Each itm As ListViewItem In lbFiles.Items.Cast(Of ListViewItem).ToList()
             Dim filename As String = itm.SubItems(1).Text
             If itm.Selected Then
                 indx += 1
@@ -291,7 +290,7 @@ Public Class FindBigFiles
             Dim itm As ListViewItem = New ListViewItem({Path.GetFileName(item), item, FormatNumber(filesize, 2).ToString + "KiB", get_string(category), last_modif})
             ' AddFile is called from the worker thread, so the row is handed to the UI thread
             ' rather than added directly.
-            lb.BeginInvoke(New AddItem(AddressOf AddListviewItem), itm)
+            lbFiles.BeginInvoke(New AddItem(AddressOf AddListviewItem), itm)
 
         Catch ex As Exception
             write_error(ex)
@@ -300,14 +299,14 @@ Public Class FindBigFiles
 
     Delegate Sub AddItem(ByVal item As ListViewItem)
     Public Sub AddListviewItem(ByVal item As ListViewItem)
-        lb.Items.Add(item)
+        lbFiles.Items.Add(item)
     End Sub
 
     Public Sub scan_completed()
         Try
             Application.DoEvents()
             ' Delete and Export stay disabled when the scan found nothing.
-            If lb.Items.Count > 0 Then
+            If lbFiles.Items.Count > 0 Then
                 DeleteFileToolStripMenuItem.Enabled = True
                 ExportResultsToolStripMenuItem.Enabled = True
             End If
@@ -325,8 +324,8 @@ Public Class FindBigFiles
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub lb_ColumnClick(sender As Object, e As ColumnClickEventArgs) Handles lb.ColumnClick
-        sort_plugin_listview(Me.lb, e)
+    Private Sub lbFiles_ColumnClick(sender As Object, e As ColumnClickEventArgs) Handles lbFiles.ColumnClick
+        sort_plugin_listview(Me.lbFiles, e)
     End Sub
 
     Public Function GetSizeKB(ByVal filename As String) As Double
@@ -350,7 +349,7 @@ Public Class FindBigFiles
     End Sub
 
     Private Sub ExportResultsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExportResultsToolStripMenuItem.Click
-        save_listview_to_log(lb)
+        save_listview_to_log(lbFiles)
     End Sub
 
     Private Sub boxDrive_CheckedChanged(sender As Object, e As EventArgs) Handles boxDrive.CheckedChanged
