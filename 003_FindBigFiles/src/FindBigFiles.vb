@@ -22,7 +22,7 @@ Public Class FindBigFiles
     Private Const SHGFI_SMALLICON As Integer = &H1
     Private Const SHGFI_LARGEICON As Integer = &H0
 
-    Private nIndex As Object = 0
+    Private nIndex As Integer = 0
 
     Private Declare Auto Function SHGetFileInfo Lib "shell32.dll" (ByVal pszPath As String,
                                           ByVal dwFileAttributes As Integer,
@@ -220,24 +220,24 @@ Public Class FindBigFiles
             Next
             ' A failure on one file, for example one removed since listing, skips the rest of the
             ' files in this folder.
-            For Each File As String In Directory.GetFiles(rootFolder, fileExtension)
+            For Each filename As String In Directory.GetFiles(rootFolder, fileExtension)
                 ' The extensions are tested on the name in lower case, so ".JPG" matches ".jpg".
-                Dim lower_name As String = File.ToLowerInvariant()
+                Dim lower_name As String = filename.ToLowerInvariant()
 
                 If boxPictures.Checked Then
                     If lower_name.EndsWith(".jpg") Or lower_name.EndsWith(".jpeg") Or lower_name.EndsWith(".raw") Or lower_name.EndsWith(".bmp") Or lower_name.EndsWith(".gif") Or lower_name.EndsWith(".png") Then
                         ' The comparison is strictly greater, so a file of exactly 100 MiB is left
                         ' out of "> 100 MiB".
-                        If GetSizeMiB(File) > size_in_mebibytes Then
-                            AddFile(File, get_string("Image"))
+                        If GetSizeMiB(filename) > size_in_mebibytes Then
+                            AddFile(filename, get_string("Image"))
                         End If
                     End If
                 End If
 
                 If boxVideo.Checked Then
                     If lower_name.EndsWith(".wmv") Or lower_name.EndsWith(".mp4") Or lower_name.EndsWith(".mkv") Or lower_name.EndsWith(".webm") Or lower_name.EndsWith(".avi") Or lower_name.EndsWith(".flv") Or lower_name.EndsWith(".mov") Then
-                        If GetSizeMiB(File) > size_in_mebibytes Then
-                            AddFile(File, get_string("Video"))
+                        If GetSizeMiB(filename) > size_in_mebibytes Then
+                            AddFile(filename, get_string("Video"))
                         End If
                     End If
                 End If
@@ -246,16 +246,16 @@ Public Class FindBigFiles
                 ' once, as a video.
                 If boxMusic.Checked And Not (boxVideo.Checked And lower_name.EndsWith(".webm")) Then
                     If lower_name.EndsWith(".wma") Or lower_name.EndsWith(".mp3") Or lower_name.EndsWith(".wav") Or lower_name.EndsWith(".webm") Or lower_name.EndsWith(".flac") Or lower_name.EndsWith(".m4a") Then
-                        If GetSizeMiB(File) > size_in_mebibytes Then
-                            AddFile(File, get_string("Music"))
+                        If GetSizeMiB(filename) > size_in_mebibytes Then
+                            AddFile(filename, get_string("Music"))
                         End If
                     End If
                 End If
 
                 If boxArchives.Checked Then
                     If lower_name.EndsWith(".zip") Or lower_name.EndsWith(".7z") Or lower_name.EndsWith(".rar") Or lower_name.EndsWith(".tar.gz") Or lower_name.EndsWith(".gzip") Then
-                        If GetSizeMiB(File) > size_in_mebibytes Then
-                            AddFile(File, get_string("Archive"))
+                        If GetSizeMiB(filename) > size_in_mebibytes Then
+                            AddFile(filename, get_string("Archive"))
                         End If
                     End If
                 End If
@@ -287,7 +287,7 @@ Public Class FindBigFiles
 
             ' The DateTime is turned into text with the current culture's format. Example: 1536
             ' bytes shows as "1.50KiB".
-            Dim itm As ListViewItem = New ListViewItem({Path.GetFileName(item), item, FormatNumber(filesize, 2).ToString + "KiB", get_string(category), last_modif})
+            Dim itm As ListViewItem = New ListViewItem({Path.GetFileName(item), item, FormatNumber(filesize, 2) + "KiB", get_string(category), last_modif})
             ' AddFile is called from the worker thread, so the row is handed to the UI thread
             ' rather than added directly.
             lbFiles.BeginInvoke(New AddItem(AddressOf AddListviewItem), itm)
