@@ -5,7 +5,7 @@ Imports System_Ninja
 Public Class FileRenamer
     Dim files_renamed As Integer
 
-    Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub FileRenamer_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If lbStrings.Items.Count > 0 Then
             For Each item As ListViewItem In lbStrings.Items
                 ' ValidString rejects "|" because it is an invalid file name character, so the
@@ -16,7 +16,7 @@ Public Class FileRenamer
         lbStrings.Items.Clear()
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FileRenamer_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         lbStrings.Columns(0).Text = get_string("Original String")
         lbStrings.Columns(1).Text = get_string("Replacement String")
@@ -60,7 +60,7 @@ Public Class FileRenamer
 
     End Sub
 
-    Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnScan.Click
+    Private Sub btnScan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnScan.Click
         If Not IO.Directory.Exists(txtPath.Text) Then
             MessageBox.Show(get_string("You must select a valid directory"))
             Exit Sub
@@ -89,9 +89,9 @@ Public Class FileRenamer
             Next
             For Each f As String In IO.Directory.GetFiles(rootFolder, fileExtension)
                 Dim renamed As Boolean = False
-                For Each k As ListViewItem In lbStrings.Items
-                    If Path.GetFileName(f).Contains(k.SubItems(0).Text) Then
-                        Dim new_filename As String = Path.GetFileName(f).Replace(k.SubItems(0).Text, k.SubItems(1).Text)
+                For Each rule As ListViewItem In lbStrings.Items
+                    If Path.GetFileName(f).Contains(rule.SubItems(0).Text) Then
+                        Dim new_filename As String = Path.GetFileName(f).Replace(rule.SubItems(0).Text, rule.SubItems(1).Text)
 
                         ' A rename that fails, for example onto a name that exists, goes to the
                         ' host's error log; the file keeps its name and the next rules still apply.
